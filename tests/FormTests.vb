@@ -226,6 +226,7 @@ Public Class FormTests
         For Each field As TextBox In Form.Controls.OfType(Of TextBox)().Where(Function(t) t.Name <> "Notes")
             Assert.Equal(fresh.Controls(field.Name).Text, field.Text)
         Next
+        fresh.Dispose()
         For Each box As CheckBox In Form.Controls.OfType(Of CheckBox)()
             Assert.False(box.Checked)
         Next
