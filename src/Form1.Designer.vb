@@ -218,7 +218,7 @@ Partial Class Form1
         Me.TextBox3.Name = "TextBox3"
         Me.TextBox3.Size = New System.Drawing.Size(41, 20)
         Me.TextBox3.TabIndex = 16
-        Me.TextBox3.Text = "0.60"
+        Me.TextBox3.Text = Format(0.60, "0.00")
         '
         'Label11
         '
@@ -236,7 +236,7 @@ Partial Class Form1
         Me.TextBox4.Name = "TextBox4"
         Me.TextBox4.Size = New System.Drawing.Size(41, 20)
         Me.TextBox4.TabIndex = 18
-        Me.TextBox4.Text = "0.29"
+        Me.TextBox4.Text = Format(0.29, "0.00")
         '
         'Label13
         '
@@ -254,7 +254,7 @@ Partial Class Form1
         Me.TextBox6.Name = "TextBox6"
         Me.TextBox6.Size = New System.Drawing.Size(41, 20)
         Me.TextBox6.TabIndex = 22
-        Me.TextBox6.Text = "2.33"
+        Me.TextBox6.Text = Format(2.33, "0.00")
         '
         'Label15
         '
@@ -272,7 +272,7 @@ Partial Class Form1
         Me.TextBox8.Name = "TextBox8"
         Me.TextBox8.Size = New System.Drawing.Size(41, 20)
         Me.TextBox8.TabIndex = 26
-        Me.TextBox8.Text = "0.58"
+        Me.TextBox8.Text = Format(0.58, "0.00")
         '
         'TextBox10
         '
@@ -280,7 +280,7 @@ Partial Class Form1
         Me.TextBox10.Name = "TextBox10"
         Me.TextBox10.Size = New System.Drawing.Size(41, 20)
         Me.TextBox10.TabIndex = 29
-        Me.TextBox10.Text = "0.87"
+        Me.TextBox10.Text = Format(0.87, "0.00")
         '
         'TextBox11
         '
@@ -288,7 +288,7 @@ Partial Class Form1
         Me.TextBox11.Name = "TextBox11"
         Me.TextBox11.Size = New System.Drawing.Size(41, 20)
         Me.TextBox11.TabIndex = 30
-        Me.TextBox11.Text = "0.29"
+        Me.TextBox11.Text = Format(0.29, "0.00")
         '
         'Label18
         '
@@ -391,7 +391,7 @@ Partial Class Form1
         Me.TextBox5.Name = "TextBox5"
         Me.TextBox5.Size = New System.Drawing.Size(41, 20)
         Me.TextBox5.TabIndex = 43
-        Me.TextBox5.Text = "0.50"
+        Me.TextBox5.Text = Format(0.50, "0.00")
         '
         'Label19
         '
@@ -409,7 +409,7 @@ Partial Class Form1
         Me.TextBox7.Name = "TextBox7"
         Me.TextBox7.Size = New System.Drawing.Size(41, 20)
         Me.TextBox7.TabIndex = 44
-        Me.TextBox7.Text = "2.33"
+        Me.TextBox7.Text = Format(2.33, "0.00")
         '
         'Label20
         '

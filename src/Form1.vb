@@ -515,14 +515,14 @@ Public Class Form1
 
         TextBox1.Text = "10"
         TextBox2.Text = "4"
-        TextBox3.Text = "0.60"
-        TextBox6.Text = "2.33"
-        TextBox7.Text = "2.33"
-        TextBox8.Text = "0.58"
-        TextBox10.Text = "0.87"
-        TextBox4.Text = "0.29"
-        TextBox11.Text = "0.29"
-        TextBox5.Text = "0.50"
+        TextBox3.Text = Format(0.60, "0.00")
+        TextBox6.Text = Format(2.33, "0.00")
+        TextBox7.Text = Format(2.33, "0.00")
+        TextBox8.Text = Format(0.58, "0.00")
+        TextBox10.Text = Format(0.87, "0.00")
+        TextBox4.Text = Format(0.29, "0.00")
+        TextBox11.Text = Format(0.29, "0.00")
+        TextBox5.Text = Format(0.50, "0.00")
 
         CheckBox1.Checked = False
         CheckBox2.Checked = False

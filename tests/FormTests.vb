@@ -62,6 +62,17 @@ Public Class FormTests
         Next
     End Sub
 
+    ''' <summary>Runs the steps with a comma as decimal separator, as on a German system.</summary>
+    Private Shared Sub WithCommaDecimals(steps As Action)
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+        Try
+            steps()
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+    End Sub
+
     Private Shared Function FindAll(parent As Control) As IEnumerable(Of Control)
         Return parent.Controls.Cast(Of Control)().SelectMany(Function(c) FindAll(c).Prepend(c))
     End Function
@@ -214,14 +225,17 @@ Public Class FormTests
 
     <Fact>
     Public Sub RestoreSetsEveryFieldAndBoxToItsDefault()
-        Dim fresh As New Bricks1.Form1()
+        Dim fresh As Bricks1.Form1 = Nothing
         For Each field As TextBox In Form.Controls.OfType(Of TextBox)()
             field.Text = "9"
         Next
         For Each box As CheckBox In Form.Controls.OfType(Of CheckBox)()
             box.Checked = True
         Next
-        Press("Button5")
+        WithCommaDecimals(Sub()
+                              fresh = New Bricks1.Form1()
+                              Press("Button5")
+                          End Sub)
 
         For Each field As TextBox In Form.Controls.OfType(Of TextBox)().Where(Function(t) t.Name <> "Notes")
             Assert.Equal(fresh.Controls(field.Name).Text, field.Text)
