@@ -201,8 +201,8 @@ Public Class Form1
                 PrintLine(1, "//")
 
                 'Generate constant OpenSCAD parameters
-                PrintLine(1, "brickthickness=" & BrickThickness & ";")
-                PrintLine(1, "brickrowwidth = " & BrickRowWidth & ";")
+                PrintLine(1, "brickthickness=" & BrickThickness.ToString(CultureInfo.InvariantCulture) & ";")
+                PrintLine(1, "brickrowwidth = " & BrickRowWidth.ToString(CultureInfo.InvariantCulture) & ";")
 
                 'Generate some required variables to get processing started
                 RowYOffset = 0.0 - BrickHeight - VerticalMortarThickness
@@ -216,7 +216,7 @@ Public Class Form1
                 ' The base height reaches exactly the top of the last row: (rows - 1) * (height +
                 ' mortar) + height. With the defaults, 3 * 0.87 + 0.58 = 3.19, which matches
                 ' MaxHeight for 4 rows.
-                PrintLine(1, "{cube([" & BrickRowWidth & ", " & ((RowsNeeded - 1) * (BrickHeight + VerticalMortarThickness)) + BrickHeight & ", " & SubstrateThickness & "]);}")
+                PrintLine(1, "{cube([" & BrickRowWidth.ToString(CultureInfo.InvariantCulture) & ", " & (((RowsNeeded - 1) * (BrickHeight + VerticalMortarThickness)) + BrickHeight).ToString(CultureInfo.InvariantCulture) & ", " & SubstrateThickness.ToString(CultureInfo.InvariantCulture) & "]);}")
 
                 PrintLine(1, "")
 
@@ -284,8 +284,8 @@ Public Class Form1
 
                         'Create next brick
                         'Print a Cube statement to generate a brick 
-                        PrintLine(1, "translate([" & leftedge & ", " & RowYOffset & ", 0.00])")
-                        PrintLine(1, "   {cube([" & ThisWidth & ", " & ThisLength & ", " & ThisThickness & "]);}")
+                        PrintLine(1, "translate([" & leftedge.ToString(CultureInfo.InvariantCulture) & ", " & RowYOffset.ToString(CultureInfo.InvariantCulture) & ", 0.00])")
+                        PrintLine(1, "   {cube([" & ThisWidth.ToString(CultureInfo.InvariantCulture) & ", " & ThisLength.ToString(CultureInfo.InvariantCulture) & ", " & ThisThickness.ToString(CultureInfo.InvariantCulture) & "]);}")
 
                         ' The loop ends only because this step is positive. A minimum width and
                         ' mortar both of zero would keep leftedge at 0 and the loop would never
@@ -311,10 +311,10 @@ Public Class Form1
                     ' rotate([90,0,0]) turns the extrude direction to -Y, so translating to
                     ' MaxHeight makes the cut span Y from MaxHeight down to 0. The triangle has
                     ' legs of BrickThickness at the X = 0 corner.
-                    PrintLine(1, "   translate([0," & MaxHeight & ", 0])")
+                    PrintLine(1, "   translate([0," & MaxHeight.ToString(CultureInfo.InvariantCulture) & ", 0])")
                     PrintLine(1, "            rotate([90, 0, 0])")
-                    PrintLine(1, "            linear_extrude(" & MaxHeight & ")")
-                    PrintLine(1, "            polygon(points =[[0, 0],[" & BrickThickness & ",0],[0," & BrickThickness & "],[0, 0]]);")
+                    PrintLine(1, "            linear_extrude(" & MaxHeight.ToString(CultureInfo.InvariantCulture) & ")")
+                    PrintLine(1, "            polygon(points =[[0, 0],[" & BrickThickness.ToString(CultureInfo.InvariantCulture) & ",0],[0," & BrickThickness.ToString(CultureInfo.InvariantCulture) & "],[0, 0]]);")
 
                 End If
 
@@ -324,10 +324,10 @@ Public Class Form1
                     ' This mirrors the left bevel at X = brickrowwidth, using the OpenSCAD
                     ' variable written near the top of the file. Renaming that variable breaks
                     ' this line.
-                    PrintLine(1, "   translate([brickrowwidth, " & MaxHeight & ", 0])")
+                    PrintLine(1, "   translate([brickrowwidth, " & MaxHeight.ToString(CultureInfo.InvariantCulture) & ", 0])")
                     PrintLine(1, "            rotate([90,-90, 0])")
-                    PrintLine(1, "            linear_extrude(" & MaxHeight & ")")
-                    PrintLine(1, "            polygon(points =[[0, 0],[" & BrickThickness & ",0],[0," & BrickThickness & "],[0, 0]]);")
+                    PrintLine(1, "            linear_extrude(" & MaxHeight.ToString(CultureInfo.InvariantCulture) & ")")
+                    PrintLine(1, "            polygon(points =[[0, 0],[" & BrickThickness.ToString(CultureInfo.InvariantCulture) & ",0],[0," & BrickThickness.ToString(CultureInfo.InvariantCulture) & "],[0, 0]]);")
                 End If
 
                 PrintLine(1, "}") 'terminate the difference with the bevel cut out

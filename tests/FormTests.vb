@@ -136,6 +136,19 @@ Public Class FormTests
         Assert.Equal(vbCrLf & "Brick Count = 7" & vbCrLf & "Process completed", Notes())
     End Sub
 
+    <Fact>
+    Public Sub GenerateWritesPointDecimalsWhereCommaIsTheSeparator()
+        WithCommaDecimals(Sub()
+                              Press("Button5")
+                              Press("Button2", "wall.scad")
+                          End Sub)
+
+        Assert.Empty(Messages)
+        Dim text = File.ReadAllText(Path.Combine(Folder, "wall.scad"))
+        Assert.Contains("{cube([10, 3.19, 0.60]);}", text)
+        Assert.Contains("translate([2.62, 0.00, 0.00])" & vbCrLf & "   {cube([2.33, 0.58, 0.87]);}", text)
+    End Sub
+
     <Theory>
     <InlineData("CheckBox2", "0: 0/2 2.5/2 5/2", "1.5: 1/2 3.5/2 6/1")>
     <InlineData("CheckBox3", "0: 0/1 1.5/2 4/2 6.5/0.5", "1.5: 0/2 2.5/2 5/2")>
