@@ -445,9 +445,7 @@ Public Class Form1
 
         Do Until EOF(1) 'We have to rely on graceful closes only
 
-            ' Input stops at a comma as well as at a line end, so a saved value that contains a
-            ' comma is split into separate records.
-            Input(1, cv1) 'Get your data into the variable 1 as a single record string and parse that string.
+            cv1 = LineInput(1) 'Get your data into the variable 1 as a single record string and parse that string.
 
             ip = InStr(cv1, DelimChar) 'Find the key value pair
 

@@ -216,11 +216,12 @@ Public Class FormTests
     <Fact>
     Public Sub LoadSetsTheNamedFieldsAndBoxes()
         Check("CheckBox1")
-        File.WriteAllLines(Path.Combine(Folder, "wall.cfg"), {"TextBox1|12", "TextBox3|NULL", "CheckBox1|Unchecked", "CheckBox4|Checked"})
+        File.WriteAllLines(Path.Combine(Folder, "wall.cfg"), {"TextBox1|12", "TextBox3|NULL", "TextBox8|0,58", "CheckBox1|Unchecked", "CheckBox4|Checked"})
         Press("Button3", "wall.cfg")
 
         Assert.Equal("12", Form.Controls("TextBox1").Text)
         Assert.Equal("NULL", Form.Controls("TextBox3").Text)
+        Assert.Equal("0,58", Form.Controls("TextBox8").Text)
         Assert.False(CType(Form.Controls("CheckBox1"), CheckBox).Checked)
         Assert.True(CType(Form.Controls("CheckBox4"), CheckBox).Checked)
         Assert.Empty(Messages)
