@@ -499,7 +499,7 @@ Public Class Form1
 
   
 
-    Private Sub TextBox12_TextChanged(sender As Object, e As EventArgs) Handles Notes.TextChanged
+    Private Sub Notes_TextChanged(sender As Object, e As EventArgs) Handles Notes.TextChanged
 
     End Sub
 
