@@ -240,7 +240,7 @@ Public Class Form1
                         ' from the minimum up to just under the maximum. The math passes through
                         ' Single, so the result carries Single precision. If min equals max, as in
                         ' the defaults, every brick has the same width.
-                        ThisWidth = CSng(BrickMinimumWidth) + Rnd() * CSng(BrickMaximumWidth - BrickMinimumWidth)
+                        ThisWidth = BrickMinimumWidth + Rnd() * (BrickMaximumWidth - BrickMinimumWidth)
                         ThisLength = BrickHeight
                         ThisThickness = BrickThickness
                         ThisHorizontalOffset = HorizontalMortarThickness
